@@ -48,13 +48,13 @@ Partial Public Class FormMain
             For TempInt = 0 To MyDiscHelper.MyCollections.Count - 1
                 TreeView.Nodes.Add(MyDiscHelper.MyCollections(TempInt).CollectionName)
                 For TempInt2 = 0 To MyDiscHelper.MyCollections(TempInt).Count - 1
-                    Dim AddNode As New TreeNode(MyDiscHelper.MyCollections(TempInt).Disc(TempInt2).DiscName)
+                    Dim AddNode As New TreeNode(MyDiscHelper.MyCollections(TempInt).Item(TempInt2).DiscName)
                     AddNode.ImageKey = AddNode.Text
                     AddNode.SelectedImageKey = AddNode.Text
                     TreeView.Nodes(TempInt).Nodes.Add(AddNode)
                     ' TreeView.Nodes(TempInt).Nodes(TempInt2) is the AddNode just added. The
                     ' disc's folder tree is built under it.
-                    ShowDirInfo(MyDiscHelper.MyCollections(TempInt).Disc(TempInt2).RootFolder, TreeView.Nodes(TempInt).Nodes(TempInt2).Nodes)
+                    ShowDirInfo(MyDiscHelper.MyCollections(TempInt).Item(TempInt2).RootFolder, TreeView.Nodes(TempInt).Nodes(TempInt2).Nodes)
                 Next
 
                 ' Each collection is expanded after all its discs are added.
@@ -99,8 +99,8 @@ Partial Public Class FormMain
         ' edit, an empty name or an unchanged name leaves the collection untouched.
         ' SelectedNode.Index is used as the collection index, which is valid because LabelEdit is
         ' enabled only at level 0.
-        If e.Label <> MyDiscHelper.MyCollections.Collection(TreeView.SelectedNode.Index).CollectionName And e.Label <> "" Then
-            MyDiscHelper.MyCollections.Collection(TreeView.SelectedNode.Index).CollectionName = e.Label
+        If e.Label <> MyDiscHelper.MyCollections.Item(TreeView.SelectedNode.Index).CollectionName And e.Label <> "" Then
+            MyDiscHelper.MyCollections.Item(TreeView.SelectedNode.Index).CollectionName = e.Label
             IsSaved = False
             If Microsoft.VisualBasic.Right(TreeView.SelectedNode.Text, 1) <> "*" Then
                 ' A trailing " *" (space plus asterisk) on a node's text marks unsaved changes.
@@ -138,7 +138,7 @@ Partial Public Class FormMain
                 ' Only collection names can be edited in place.
                 TreeView.LabelEdit = True
                 Dim ShowCollection As DiscCollection
-                ShowCollection = MyDiscHelper.MyCollections.Collection(TreeView.SelectedNode.Index)
+                ShowCollection = MyDiscHelper.MyCollections.Item(TreeView.SelectedNode.Index)
                 PictureBox1.Image = My.Resources.LCollection
 
                 Select Case CurrentLang
@@ -164,7 +164,7 @@ Partial Public Class FormMain
             Case 1
                 TreeView.LabelEdit = False
                 Dim ShowDisc As Disc
-                ShowDisc = MyDiscHelper.MyCollections.Collection(TreeView.SelectedNode.Parent.Index).Disc(TreeView.SelectedNode.Index)
+                ShowDisc = MyDiscHelper.MyCollections.Item(TreeView.SelectedNode.Parent.Index).Item(TreeView.SelectedNode.Index)
                 Try
                     PictureBox1.Image = ImageList_ListView_Large.Images.Item(InfoName.Text)
                     ' The result is not used. The call is here only so that a missing image raises
@@ -344,20 +344,20 @@ Partial Public Class FormMain
             DiscIndex = Functions.GetCollectionNode(TreeView.SelectedNode, 1).Index
             ' Only discs whose node ends in "*" are written. The marker is cut off after writing.
             If Microsoft.VisualBasic.Right(TreeView.Nodes(CollectionIndex).Nodes(DiscIndex).Text, 1) = "*" Then
-                MyDiscHelper.SaveDiscFile(MyDiscHelper.MyCollections.Collection(CollectionIndex).Disc(DiscIndex).DiscName, MyDiscHelper.MyCollections.Collection(CollectionIndex).Disc(DiscIndex))
+                MyDiscHelper.SaveDiscFile(MyDiscHelper.MyCollections.Item(CollectionIndex).Item(DiscIndex).DiscName, MyDiscHelper.MyCollections.Item(CollectionIndex).Item(DiscIndex))
                 TreeView.Nodes(CollectionIndex).Nodes(DiscIndex).Text = Microsoft.VisualBasic.Left(TreeView.Nodes(CollectionIndex).Nodes(DiscIndex).Text, Len(TreeView.Nodes(CollectionIndex).Nodes(DiscIndex).Text) - 2)
-                MsgBox("光盘 " & MyDiscHelper.MyCollections.Collection(CollectionIndex).Disc(DiscIndex).DiscName & " 信息保存成功！", MsgBoxStyle.Information)
+                MsgBox("光盘 " & MyDiscHelper.MyCollections.Item(CollectionIndex).Item(DiscIndex).DiscName & " 信息保存成功！", MsgBoxStyle.Information)
             End If
         Else
             '------------------------------------------From Collection Level----------------------------------------
             'When the selected node is a collection
             'Get the collection index of the selected collection
             'Object TreeView.Nodes(CollectionIndex) is the collection you want to save
-            For TempInt = 0 To MyDiscHelper.MyCollections.Collection(CollectionIndex).Count - 1
+            For TempInt = 0 To MyDiscHelper.MyCollections.Item(CollectionIndex).Count - 1
                 If Microsoft.VisualBasic.Right(TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text, 1) = "*" Then
-                    MyDiscHelper.SaveDiscFile(MyDiscHelper.MyCollections.Collection(CollectionIndex).Disc(TempInt).DiscName, MyDiscHelper.MyCollections.Collection(CollectionIndex).Disc(TempInt))
+                    MyDiscHelper.SaveDiscFile(MyDiscHelper.MyCollections.Item(CollectionIndex).Item(TempInt).DiscName, MyDiscHelper.MyCollections.Item(CollectionIndex).Item(TempInt))
                     TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text = Microsoft.VisualBasic.Left(TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text, Len(TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text) - 2)
-                    MsgBox("光盘集合 " & MyDiscHelper.MyCollections.Collection(CollectionIndex).CollectionName & " 所有光盘信息保存成功！", MsgBoxStyle.Information)
+                    MsgBox("光盘集合 " & MyDiscHelper.MyCollections.Item(CollectionIndex).CollectionName & " 所有光盘信息保存成功！", MsgBoxStyle.Information)
                 End If
             Next
         End If
@@ -369,7 +369,7 @@ Partial Public Class FormMain
         For TempInt = 0 To TreeView.Nodes.Count - 1
             For TempInt2 = 0 To TreeView.Nodes(TempInt).Nodes.Count - 1
                 If Microsoft.VisualBasic.Right(TreeView.Nodes(TempInt).Nodes(TempInt2).Text, 1) = "*" Then
-                    MyDiscHelper.SaveDiscFile(MyDiscHelper.MyCollections.Collection(TempInt).Disc(TempInt2).DiscName, MyDiscHelper.MyCollections.Collection(TempInt).Disc(TempInt2))
+                    MyDiscHelper.SaveDiscFile(MyDiscHelper.MyCollections.Item(TempInt).Item(TempInt2).DiscName, MyDiscHelper.MyCollections.Item(TempInt).Item(TempInt2))
                     TreeView.Nodes(TempInt).Nodes(TempInt2).Text = Microsoft.VisualBasic.Left(TreeView.Nodes(TempInt).Nodes(TempInt2).Text, Len(TreeView.Nodes(TempInt).Nodes(TempInt2).Text) - 2)
                 End If
             Next
@@ -424,7 +424,7 @@ Partial Public Class FormMain
                     TempDisc = MyDiscHelper.ReadDiscFile(OpenDiscFile.FileNames(TempInt))
                     ' The node goes to the end of the collection node and the record to the end of
                     ' the collection. This keeps tree index and collection index in step.
-                    MyDiscHelper.MyCollections.Collection(AddDiscNode.Parent.Index).Add(TempDisc)
+                    MyDiscHelper.MyCollections.Item(AddDiscNode.Parent.Index).Add(TempDisc)
                     ShowDirInfo(TempDisc.RootFolder, AddDiscNode.Nodes)
                 End If
             Next
@@ -459,7 +459,7 @@ Partial Public Class FormMain
             MsgBoxResult = MsgBox("你真的要删除光盘信息" & Chr(34) & DeleteDiscNode.Text & Chr(34) & "吗？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
             If MsgBoxResult = MsgBoxResult.Yes Then
                 TreeView.Nodes.Remove(DeleteDiscNode)
-                MyDiscHelper.MyCollections.Collection(GetCollectionNode(TreeView.SelectedNode, 0).Index).Remove(DeleteDiscNode.Index)
+                MyDiscHelper.MyCollections.Item(GetCollectionNode(TreeView.SelectedNode, 0).Index).Remove(DeleteDiscNode.Index)
                 GetCollectionNode(TreeView.SelectedNode, 0).Text = GetCollectionNode(TreeView.SelectedNode, 0).Text & "*"
                 MsgBox("光盘信息" & Chr(34) & DeleteDiscNode.Text & Chr(34) & "删除成功！", MsgBoxStyle.Information)
                 IsSaved = False

@@ -800,16 +800,6 @@ Module Functions
         Return TempArray
     End Function
 
-    ''' <summary>
-    ''' The path passed in needs the trailing backslash, as in "D:\".
-    ''' </summary>
-    Private Declare Function GetDriveType Lib "kernel32" Alias "GetDriveTypeA" (ByVal nDrive As String) As Integer
-
-    Public Declare Function SHGetFileInfo Lib "shell32.dll" Alias _
-        "SHGetFileInfo" (ByVal pszPath As String, ByVal dwFileAttributes _
-        As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, _
-        ByVal uFlags As Integer) As IntPtr
-
     <StructLayout(LayoutKind.Sequential)> _
     Public Structure SHFILEINFO
 

@@ -1,0 +1,30 @@
+' Stand-in for kernel32's GetDriveType and shell32's SHGetFileInfo, which this machine can't have.
+' They keep the names and signatures of the two Declare statements, so no caller changes.
+Partial Module Functions
+
+    ''' <summary>
+    ''' Stands in for the drives: a drive is the folder named like it ("E:") in the working
+    ''' directory, which is what New DirectoryInfo("E:") reads. Such a drive answers DRIVE_CDROM,
+    ''' any other DRIVE_NO_ROOT_DIR. The trailing backslash of "E:\" is dropped, since under
+    ''' MONO_IOMAP=all only "E:" finds that folder.
+    ''' </summary>
+    Private Function GetDriveType(ByVal nDrive As String) As Integer
+        If System.IO.Directory.Exists(nDrive.TrimEnd("\"c)) Then
+            Return DRIVE_CDROM
+        End If
+        Return DRIVE_NO_ROOT_DIR
+    End Function
+
+    ''' <summary>
+    ''' Stands in for the shell's icons: psfi.hIcon gets a handle to a blank icon, 16 pixels with
+    ''' SHGFI_SMALLICON and 32 without, and the answer is non-zero.
+    ''' </summary>
+    Public Function SHGetFileInfo(ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
+        Dim IconSize As Integer = If((uFlags And SHGFI_SMALLICON) <> 0, 16, 32)
+        Using BlankIcon As New Bitmap(IconSize, IconSize)
+            psfi.hIcon = BlankIcon.GetHicon()
+        End Using
+        Return New IntPtr(1)
+    End Function
+
+End Module
