@@ -216,8 +216,8 @@ Partial Public Class FormMain
             ' Nothing is removed unless the user answers Yes.
             TempResult = MsgBox("你真的要删除光盘夹""" & TempNode.Text & """吗？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
             If TempResult = DialogResult.Yes Then
-                TreeView.Nodes.Remove(TempNode)
                 MyDiscHelper.MyCollections.Remove(TempNode.Index)
+                TreeView.Nodes.Remove(TempNode)
                 MsgBox("光盘夹""" & TempNode.Text & """删除成功！", MsgBoxStyle.Information)
                 ' Marks the catalogue as changed since the last save.
                 IsSaved = False

@@ -393,17 +393,14 @@ Partial Public Class FormMain
         Dim TempDisc As Disc
         Dim DiscFileName As String
         Dim DuplicateFlag As Boolean = False
-        Dim ResultSplit() As String
 
         OpenNewDisc = OpenDiscFile.ShowDialog()
 
         If OpenNewDisc = Windows.Forms.DialogResult.OK Then
             For TempInt = 0 To OpenDiscFile.FileNames.Length - 1
                 DuplicateFlag = False
-                ' Only the text after the last backslash is kept, so "D:\Data\Backup.abc" gives
-                ' "Backup.abc".
-                ResultSplit = Split(OpenDiscFile.FileNames(TempInt), "\")
-                DiscFileName = ResultSplit(ResultSplit.Length - 1)
+                ' Only the file name is kept, so "D:\Data\Backup.abc" gives "Backup.abc".
+                DiscFileName = IO.Path.GetFileName(OpenDiscFile.FileNames(TempInt))
                 ' Duplicates are checked only inside the collection of the selected node, and only
                 ' by node text against the name without its extension.
                 For TempInt2 = 0 To GetCollectionNode(TreeView.SelectedNode, 0).Nodes.Count - 1
@@ -458,12 +455,15 @@ Partial Public Class FormMain
             DeleteDiscNode = Functions.GetCollectionNode(TreeView.SelectedNode, 1)
             MsgBoxResult = MsgBox("你真的要删除光盘信息" & Chr(34) & DeleteDiscNode.Text & Chr(34) & "吗？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
             If MsgBoxResult = MsgBoxResult.Yes Then
-                TreeView.Nodes.Remove(DeleteDiscNode)
-                MyDiscHelper.MyCollections.Item(GetCollectionNode(TreeView.SelectedNode, 0).Index).Remove(DeleteDiscNode.Index)
-                GetCollectionNode(TreeView.SelectedNode, 0).Text = GetCollectionNode(TreeView.SelectedNode, 0).Text & "*"
+                Dim CollectionNode As TreeNode = GetCollectionNode(DeleteDiscNode, 0)
+                MyDiscHelper.MyCollections.Item(CollectionNode.Index).Remove(DeleteDiscNode.Index)
+                DeleteDiscNode.Remove()
+                If Microsoft.VisualBasic.Right(CollectionNode.Text, 1) <> "*" Then
+                    CollectionNode.Text = CollectionNode.Text & " *"
+                End If
                 MsgBox("光盘信息" & Chr(34) & DeleteDiscNode.Text & Chr(34) & "删除成功！", MsgBoxStyle.Information)
                 IsSaved = False
-                TreeView.SelectedNode = Functions.GetCollectionNode(TreeView.SelectedNode, 0)
+                TreeView.SelectedNode = CollectionNode
             End If
         End If
     End Sub

@@ -473,7 +473,7 @@ Module Functions
                 Dim TempBinaryReader As New BinaryReader(TempFileStream)
                 TempCollection.Add(FileToDisc(TempBinaryReader))
 
-                TempBitmap_Large = New Bitmap(IO.Path.GetFullPath("Data\" & TempString & "\Icon\L" & TempString & ".ico"))
+                TempBitmap_Large = New Bitmap(IO.Path.GetFullPath(IO.Path.Combine("Data", TempString, "Icon", "L" & TempString & ".ico")))
                 TempIcon_Large = Icon.FromHandle(TempBitmap_Large.GetHicon)
                 ' Icons are keyed by disc name. The small icon is shared by the small list view
                 ' and the tree view.
@@ -481,7 +481,7 @@ Module Functions
                 TempBitmap_Large.Dispose()
                 TempIcon_Large.Dispose()
 
-                TempBitmap_Small = New Bitmap(IO.Path.GetFullPath("Data\" & TempString & "\Icon\S" & TempString & ".ico"))
+                TempBitmap_Small = New Bitmap(IO.Path.GetFullPath(IO.Path.Combine("Data", TempString, "Icon", "S" & TempString & ".ico")))
                 TempIcon_Small = Icon.FromHandle(TempBitmap_Small.GetHicon)
                 FormMain.ImageList_ListView_Small.Images.Add(TempString, TempIcon_Small)
                 FormMain.ImageList_TreeView.Images.Add(TempString, TempIcon_Small)

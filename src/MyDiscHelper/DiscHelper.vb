@@ -91,8 +91,8 @@ Namespace MyDiscHelper
                 ' The icon paths are built from DiscName, not FilePath, so the two must match for
                 ' the Icon folder created above to be used. Both image lists must already hold an
                 ' image keyed by the disc name.
-                FormMain.ImageList_ListView_Large.Images(TempDisc.DiscName).Save(System.IO.Path.GetFullPath("Data\" & TempDisc.DiscName & "\Icon\") & "L" & TempDisc.DiscName & ".ico", System.Drawing.Imaging.ImageFormat.MemoryBmp)
-                FormMain.ImageList_ListView_Small.Images(TempDisc.DiscName).Save(System.IO.Path.GetFullPath("Data\" & TempDisc.DiscName & "\Icon\") & "S" & TempDisc.DiscName & ".ico", System.Drawing.Imaging.ImageFormat.MemoryBmp)
+                FormMain.ImageList_ListView_Large.Images(TempDisc.DiscName).Save(System.IO.Path.GetFullPath(System.IO.Path.Combine("Data", TempDisc.DiscName, "Icon", "L" & TempDisc.DiscName & ".ico")), System.Drawing.Imaging.ImageFormat.MemoryBmp)
+                FormMain.ImageList_ListView_Small.Images(TempDisc.DiscName).Save(System.IO.Path.GetFullPath(System.IO.Path.Combine("Data", TempDisc.DiscName, "Icon", "S" & TempDisc.DiscName & ".ico")), System.Drawing.Imaging.ImageFormat.MemoryBmp)
 
                 ' CreateNew throws IOException if the file appeared after the Exists check.
                 Dim TempFileStream As New System.IO.FileStream(Path.GetFullPath("Data\" & FilePath & "\" & FilePath & ".DHF"), FileMode.CreateNew)
