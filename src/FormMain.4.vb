@@ -102,12 +102,12 @@ Partial Public Class FormMain
         If e.Label <> MyDiscHelper.MyCollections.Item(TreeView.SelectedNode.Index).CollectionName And e.Label <> "" Then
             MyDiscHelper.MyCollections.Item(TreeView.SelectedNode.Index).CollectionName = e.Label
             IsSaved = False
-            If Microsoft.VisualBasic.Right(TreeView.SelectedNode.Text, 1) <> "*" Then
-                ' A trailing " *" (space plus asterisk) on a node's text marks unsaved changes.
-                ' Every place that clears it cuts exactly two characters, so the marker must stay
-                ' two characters long.
-                TreeView.SelectedNode.Text = TreeView.SelectedNode.Text & " *"
-            End If
+            ' A trailing " *" (space plus asterisk) on a node's text marks unsaved changes.
+            ' Every place that clears it cuts exactly two characters, so the marker must stay
+            ' two characters long. The edit is cancelled so that the tree does not put the bare
+            ' label back over the marked name.
+            e.CancelEdit = True
+            TreeView.SelectedNode.Text = e.Label & " *"
         End If
     End Sub
 
