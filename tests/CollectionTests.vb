@@ -56,7 +56,8 @@ Public Class CollectionTests
     End Sub
 
     <Fact>
-    Public Sub DeleteCollectionAsksAndRemovesThatOneAndAnEmptyTreeClearsTheInfo()
+    Public Sub DeleteCollectionAsksAndRemovesThatOneAlsoAfterARestartAndAnEmptyTreeClearsTheInfo()
+        Dim Folder As String = Ui.NewFolder()
         Ui.Run(Sub()
                    Dim Main As FormMain = Ui.StartMain()
                    Ui.Answer(Sub(Box)
@@ -69,18 +70,21 @@ Public Class CollectionTests
                    Main.MenuDeleteCollection.PerformClick()
                    Assert.Equal(2, Main.MyDiscHelper.MyCollections.Count)
 
-                   Ui.Answer(Ui.Press(DialogResult.Yes), Ui.Press(DialogResult.OK))
+                   Ui.Answer(Ui.Press(DialogResult.Yes), Ui.Press(DialogResult.OK), Ui.Press(DialogResult.OK))
                    Main.MenuDeleteCollection.PerformClick()
                    Assert.Equal({Resources.Untitled_Collection_CH & "  *"}, Ui.Texts(Main.TreeView.Nodes))
-                   Assert.Equal(Resources.Untitled_Collection_CH & " ", Main.MyDiscHelper.MyCollections(0).CollectionName)
-
+                   Main.ToolSaveAll.PerformClick()
+               End Sub, Folder)
+        Ui.Run(Sub()
+                   Dim Main As FormMain = Ui.StartMain()
+                   Assert.Equal({Resources.Untitled_Collection_CH & " "}, Ui.Texts(Main.TreeView.Nodes))
                    Main.TreeView.SelectedNode = Main.TreeView.Nodes(0)
                    Ui.Answer(Ui.Press(DialogResult.Yes), Ui.Press(DialogResult.OK))
                    Main.MenuDeleteCollection.PerformClick()
                    Assert.Equal(0, Main.MyDiscHelper.MyCollections.Count)
                    Assert.Equal("", Main.InfoName.Text)
                    Assert.Equal(0, Main.ListView_Browser.Items.Count)
-               End Sub)
+               End Sub, Folder)
     End Sub
 
 End Class
