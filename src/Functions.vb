@@ -679,8 +679,9 @@ Module Functions
                     ' InStr returns the 1-based match position or 0, and any nonzero value counts
                     ' as a hit. An empty FindText makes InStr return 1, so everything matches.
                     If InStr(TempFile.FileName.ToLower, FindText.ToLower) Then
-                        ' Results are the same objects as in the disc tree. Their ParentID is
-                        ' overwritten with the disc name passed down.
+                        ' Results are copies of the disc tree's entries whose ParentID is the disc
+                        ' name passed down; the tree keeps its own ParentIDs, which saving needs.
+                        TempFile = TempFile.Clone()
                         TempFile.ParentID = ParentID
                         SearchResultFolder.Files.Add(TempFile)
                     End If
@@ -688,6 +689,7 @@ Module Functions
             Else
                 For Each TempFile In Target.Files
                     If InStr(TempFile.FileName, FindText) Then
+                        TempFile = TempFile.Clone()
                         TempFile.ParentID = ParentID
                         SearchResultFolder.Files.Add(TempFile)
                     End If
@@ -697,6 +699,7 @@ Module Functions
                 For Each TempFolder In Target.Folders
                     '判断文件夹名是否包含所搜内容，是就将此文件加入
                     If InStr(TempFolder.FolderName.ToLower, FindText.ToLower) Then
+                        TempFolder = TempFolder.Clone()
                         TempFolder.ParentID = ParentID
                         SearchResultFolder.Folders.Add(TempFolder)
                     End If
@@ -709,6 +712,7 @@ Module Functions
                 For Each TempFolder In Target.Folders
                     '判断文件夹名是否包含所搜内容，是就将此文件加入
                     If InStr(TempFolder.FolderName, FindText) Then
+                        TempFolder = TempFolder.Clone()
                         TempFolder.ParentID = ParentID
                         SearchResultFolder.Folders.Add(TempFolder)
                     End If

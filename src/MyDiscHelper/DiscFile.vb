@@ -130,6 +130,13 @@ Namespace MyDiscHelper
                 MySize = Value
             End Set
         End Property
+        ''' <summary>
+        ''' A shallow copy, such as a search result whose ParentID may change without touching the
+        ''' disc's own entry.
+        ''' </summary>
+        Public Function Clone() As DiscFile
+            Return CType(MemberwiseClone(), DiscFile)
+        End Function
     End Class
 
     ''' <summary>

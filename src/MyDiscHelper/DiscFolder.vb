@@ -158,6 +158,13 @@ Namespace MyDiscHelper
                 MyFiles = Value
             End Set
         End Property
+        ''' <summary>
+        ''' A shallow copy, such as a search result whose ParentID may change without touching the
+        ''' disc's own entry.
+        ''' </summary>
+        Public Function Clone() As DiscFolder
+            Return CType(MemberwiseClone(), DiscFolder)
+        End Function
     End Class
 
     ''' <summary>
