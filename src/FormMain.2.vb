@@ -227,7 +227,7 @@ Partial Public Class FormMain
         Select Case CurrentLang
             Case Language.CH
 
-                StatusBar.Items.Item(0).Text = My.Resources.Change_Collection_Name_CH
+                StatusBar.Items.Item(0).Text = My.Resources.Delete_Collection_CH
 
             Case Language.EN
 

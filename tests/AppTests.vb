@@ -45,8 +45,8 @@ Public Class AppTests
                    Main.MenuLangCH.PerformClick()
                    Assert.Equal(Chinese, AllTexts(Main))
                    Assert.Equal({Resources.Menu_File_CH, Resources.Name_CH, Resources.Label_CH & ":"}, {Main.Menu_File.Text, Main.ColumnName.Text, Main.InfoLabelL.Text})
-                   Ui.Raise(Main, "ToolNewDisc_MouseHover")
-                   Assert.Equal(Resources.New_Disc_CH, Main.StatusBar.Items(0).Text)
+                   Ui.Raise(Main, "MenuDeleteCollection_MouseEnter")
+                   Assert.Equal(Resources.Delete_Collection_CH, Main.StatusBar.Items(0).Text)
                End Sub)
     End Sub
 
