@@ -11,10 +11,7 @@ Public Class BrowseTests
     <Fact>
     Public Sub BrowseListsDiscsFoldersAndFilesWithTheirInfoAndGoesIntoAFolderAndUp()
         Ui.Run(Sub()
-                   Dim Main As FormMain = Ui.StartMain()
-                   Ui.MakeDrive("E:")
-                   Main.TreeView.SelectedNode = Main.TreeView.Nodes(0)
-                   Ui.AddDisc(Main, "E:", "Disc1")
+                   Dim Main As FormMain = Ui.StartWithDisc()
                    Dim DiscNode As TreeNode = Main.TreeView.Nodes(0).Nodes(0)
                    Main.TreeView.SelectedNode = DiscNode
                    Assert.Equal({"Docs=2 Bytes", "Empty=0 Bytes", "Music=7.81 KB", "readme.txt=6 Bytes"}, Listed(Main.ListView_Browser))

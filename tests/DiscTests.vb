@@ -45,10 +45,7 @@ Public Class DiscTests
     <Fact>
     Public Sub OpenDiscFileAddsTheSavedDiscUnderItsOwnNameAndRefusesItTwice()
         Ui.Run(Sub()
-                   Dim Main As FormMain = Ui.StartMain()
-                   Ui.MakeDrive("E:")
-                   Main.TreeView.SelectedNode = Main.TreeView.Nodes(0)
-                   Ui.AddDisc(Main, "E:", "Disc1")
+                   Dim Main As FormMain = Ui.StartWithDisc()
                    Ui.Answer(Ui.Press(DialogResult.OK))
                    Main.ToolSaveAll.PerformClick()
                    Main.MyDiscHelper.NewCollection("Music", Main.TreeView)
@@ -69,11 +66,8 @@ Public Class DiscTests
 
     ''' <summary>Starts with discs Disc1 from E: and Disc2 from F: in the first collection.</summary>
     Private Shared Function StartWithTwoDiscs() As FormMain
-        Dim Main As FormMain = Ui.StartMain()
-        Ui.MakeDrive("E:")
+        Dim Main As FormMain = Ui.StartWithDisc()
         Ui.MakeDrive("F:")
-        Main.TreeView.SelectedNode = Main.TreeView.Nodes(0)
-        Ui.AddDisc(Main, "E:", "Disc1")
         Ui.Answer(Ui.ChooseDrive("F:", "Disc2"), Ui.Press(DialogResult.Yes))
         Main.ToolNewDisc.PerformClick()
         Return Main

@@ -73,10 +73,7 @@ Public Class RulesTests
     <Fact>
     Public Sub NodesMapToTheirCollectionDiscAndFolderAtEachLevelAndTheMarkerIsCut()
         Ui.Run(Sub()
-                   Dim Main As FormMain = Ui.StartMain()
-                   Ui.MakeDrive("E:")
-                   Main.TreeView.SelectedNode = Main.TreeView.Nodes(0)
-                   Ui.AddDisc(Main, "E:", "Disc1")
+                   Dim Main As FormMain = Ui.StartWithDisc()
                    Dim DiscNode As TreeNode = Main.TreeView.Nodes(0).Nodes(0)
                    Dim MusicNode As TreeNode = DiscNode.Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = "Music")
                    Dim RockNode As TreeNode = MusicNode.Nodes(0)

@@ -113,6 +113,15 @@ Friend Module Ui
         Main.ToolNewDisc.PerformClick()
     End Sub
 
+    ''' <summary>Starts the main form with disc Disc1, scanned from drive E:, in the first collection.</summary>
+    Friend Function StartWithDisc() As FormMain
+        Dim Main As FormMain = StartMain()
+        MakeDrive("E:")
+        Main.TreeView.SelectedNode = Main.TreeView.Nodes(0)
+        AddDisc(Main, "E:", "Disc1")
+        Return Main
+    End Function
+
     ''' <summary>Calls the form's own handler Name, as its control would.</summary>
     Friend Sub Raise(ByVal Target As Form, ByVal Name As String, Optional ByVal Args As EventArgs = Nothing)
         Target.GetType().GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Target, If(Args, EventArgs.Empty)})
