@@ -108,6 +108,9 @@ Partial Public Class FormMain
             ' label back over the marked name.
             e.CancelEdit = True
             TreeView.SelectedNode.Text = e.Label & " *"
+        ElseIf e.Label = "" Then
+            ' An empty name is not committed either, so the node keeps its name (TempNodeText).
+            e.CancelEdit = True
         End If
     End Sub
 

@@ -44,8 +44,16 @@ Public Class CollectionTests
                    Dim Main As FormMain = Ui.StartMain()
                    Ui.Answer(Ui.Press(DialogResult.OK), Ui.Press(DialogResult.OK))
                    Main.ToolSaveAll.PerformClick()
-                   Main.MenuChangeCollectionName.PerformClick()
                    Dim Node As TreeNode = Main.TreeView.Nodes(0)
+                   Dim SavedText As String = Node.Text
+                   Dim SavedName As String = Main.MyDiscHelper.MyCollections(0).CollectionName
+                   Main.MenuChangeCollectionName.PerformClick()
+                   Main.TreeView.Controls.OfType(Of TextBox).Single().Text = ""
+                   Node.EndEdit(False)
+                   Assert.Equal(SavedName, Main.MyDiscHelper.MyCollections(0).CollectionName)
+                   Assert.Equal(SavedText, Node.Text)
+
+                   Main.MenuChangeCollectionName.PerformClick()
                    Assert.True(Node.IsEditing)
                    Main.TreeView.Controls.OfType(Of TextBox).Single().Text = "Music"
                    Node.EndEdit(False)

@@ -14,6 +14,12 @@ Public Class SearchTests
                    Main.TreeView.SelectedNode = Main.TreeView.Nodes(0)
                    Ui.AddDisc(Main, "E:", "Disc1")
                    Ui.AddDisc(Main, "F:", "Disc2", 1)
+                   Main.TreeView.SelectedNode = Main.TreeView.Nodes(0).Nodes(0)
+                   Main.ToolComboBoxSearch.Text = "a.mp3"
+                   Main.FindFromCurrentDisc.PerformClick()
+                   Main.ListView_Find.Items(0).Selected = True
+                   Ui.Raise(Main, "ListView_Find_DoubleClick")
+                   Assert.Equal({"Rock", "Disc1 *"}, {Main.TreeView.SelectedNode.Text, Main.TreeView.SelectedNode.Parent.Parent.Text})
                    Ui.Answer(Ui.Press(DialogResult.OK))
                    Main.ToolSaveAll.PerformClick()
                    Main.TreeView.SelectedNode = Main.TreeView.Nodes(0).Nodes(0)
@@ -21,7 +27,7 @@ Public Class SearchTests
                    Main.ToolComboBoxSearch.Text = "mp"
                    Assert.False(Main.ToolButtonSearch.Enabled)
                    Ui.Raise(Main, "ToolComboBoxSearch_KeyPress", New KeyPressEventArgs(ChrW(13)))
-                   Assert.Equal(0, Main.ListView_Find.Items.Count)
+                   Assert.Equal({"a.mp3"}, Found(Main))
                    Main.ToolComboBoxSearch.Text = "mp3"
                    Assert.True(Main.ToolButtonSearch.Enabled)
                    Ui.Raise(Main, "ToolComboBoxSearch_KeyPress", New KeyPressEventArgs(ChrW(13)))
