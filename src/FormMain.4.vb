@@ -253,7 +253,13 @@ Partial Public Class FormMain
             MsgBox("请先添加光盘夹！", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        ' A disc needs a collection to go into, so at least one must exist.
+        ' A disc needs a collection to go into, so at least one must exist. With no node
+        ' selected, the dialog preselects the first collection.
+        Try
+            TreeView.SelectedNode.Text = TreeView.SelectedNode.Text
+        Catch ex As NullReferenceException
+            TreeView.SelectedNode = TreeView.Nodes(0)
+        End Try
         SelectDisc.ShowDialog(Me)
     End Sub
 
@@ -396,6 +402,18 @@ Partial Public Class FormMain
         Dim TempDisc As Disc
         Dim DiscFileName As String
         Dim DuplicateFlag As Boolean = False
+
+        ' The disc goes into the selected node's collection, so one must exist; with no node
+        ' selected, the first collection is taken, as in the other handlers.
+        If TreeView.Nodes.Count = 0 Then
+            MsgBox("请先添加光盘夹！", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Try
+            TreeView.SelectedNode.Text = TreeView.SelectedNode.Text
+        Catch ex As NullReferenceException
+            TreeView.SelectedNode = TreeView.Nodes(0)
+        End Try
 
         OpenNewDisc = OpenDiscFile.ShowDialog()
 

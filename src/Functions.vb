@@ -131,18 +131,22 @@ Module Functions
         Dim TempFileInfo As FileInfo
         Dim FolderNum As Integer = 0
         If DirInfo.Exists Then
-            For Each TempDirInfo In DirInfo.GetDirectories
-                ' IDs are the parent ID plus "." and one counter shared by folders and then files.
-                ' For root "0" with two subfolders and one file, that gives "0.0", "0.1" and
-                ' "0.2". FileToTempFolder2 links records back together by these IDs, so they must
-                ' stay unique within a disc.
-                TempDiscFolder.Folders.Add(DirInfoToDiscFolder(TempDirInfo, ID & "." & FolderNum, ID))
-                FolderNum += 1
-            Next
-            For Each TempFileInfo In DirInfo.GetFiles
-                TempDiscFolder.Files.Add(FileInfoToDiscFile(TempFileInfo, ID & "." & FolderNum, ID))
-                FolderNum += 1
-            Next
+            ' A folder the system keeps closed is kept without contents, as ShowDirInfo shows it.
+            Try
+                For Each TempDirInfo In DirInfo.GetDirectories
+                    ' IDs are the parent ID plus "." and one counter shared by folders and then files.
+                    ' For root "0" with two subfolders and one file, that gives "0.0", "0.1" and
+                    ' "0.2". FileToTempFolder2 links records back together by these IDs, so they must
+                    ' stay unique within a disc.
+                    TempDiscFolder.Folders.Add(DirInfoToDiscFolder(TempDirInfo, ID & "." & FolderNum, ID))
+                    FolderNum += 1
+                Next
+                For Each TempFileInfo In DirInfo.GetFiles
+                    TempDiscFolder.Files.Add(FileInfoToDiscFile(TempFileInfo, ID & "." & FolderNum, ID))
+                    FolderNum += 1
+                Next
+            Catch ex As UnauthorizedAccessException
+            End Try
         End If
         With TempDiscFolder
             .FolderName = DirInfo.Name
@@ -157,8 +161,11 @@ Module Functions
                 .FolderSize += TempFolder.FolderSize
             Next
             If DirInfo.Exists Then
-                .ContainFileNum = DirInfo.GetFiles.Length
-                .ContainFolderNum = DirInfo.GetDirectories.Length
+                Try
+                    .ContainFileNum = DirInfo.GetFiles.Length
+                    .ContainFolderNum = DirInfo.GetDirectories.Length
+                Catch ex As UnauthorizedAccessException
+                End Try
             Else
                 .ContainFileNum = 0
                 .ContainFolderNum = 0
@@ -516,6 +523,9 @@ Module Functions
                 i += 1
             Next
         Catch ex As DirectoryNotFoundException
+        Catch ex As UnauthorizedAccessException
+            ' A folder the system keeps closed, such as a drive's System Volume Information,
+            ' stays as a node without children.
         End Try
         i = 0
         Return TempNodes

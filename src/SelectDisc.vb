@@ -198,7 +198,8 @@ Public Class SelectDisc
 
     Private Sub ListView_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView.SelectedIndexChanged
 
-        OK_Button.Enabled = True
+        ' OK needs a selected drive; deselecting one disables it again.
+        OK_Button.Enabled = ListView.SelectedItems.Count = 1
 
         If ListView.SelectedItems.Count = 1 Then
             ' Drops the last five characters, the " (E:)" suffix, so "DATA (E:)" gives "DATA" as

@@ -92,6 +92,8 @@ Public Class CollectionTests
                    Assert.Equal(0, Main.MyDiscHelper.MyCollections.Count)
                    Assert.Equal("", Main.InfoName.Text)
                    Assert.Equal(0, Main.ListView_Browser.Items.Count)
+                   Main.ToolOpenDisc.PerformClick()
+                   Assert.Equal("请先添加光盘夹！", Ui.Messages.Last())
                End Sub, Folder)
     End Sub
 

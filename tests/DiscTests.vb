@@ -23,6 +23,19 @@ Public Class DiscTests
                    Assert.Equal({Resources.NameUsed_CH, Resources.MayAdded_CH}, Ui.Messages.Where(Function(Text) Text <> Resources.New_Disc_CH))
                    Assert.Equal(1, Main.MyDiscHelper.MyCollections(0).Count)
 
+                   Main.TreeView.SelectedNode = Nothing
+                   Dim OKEnabled As Boolean = True
+                   Ui.Answer(Sub(Box)
+                                 Dim Dialog As SelectDisc = CType(Box, SelectDisc)
+                                 Dialog.ListView.Items(0).Selected = True
+                                 Dialog.ListView.Items(0).Selected = False
+                                 OKEnabled = Dialog.OK_Button.Enabled
+                                 Box.DialogResult = DialogResult.Cancel
+                             End Sub)
+                   Main.ToolNewDisc.PerformClick()
+                   Assert.False(OKEnabled)
+                   Assert.Same(Main.TreeView.Nodes(0), Main.TreeView.SelectedNode)
+
                    IO.Directory.Delete("E:", True)
                    Dim Shown As String = Nothing
                    Ui.Answer(Sub(Box)
@@ -61,6 +74,11 @@ Public Class DiscTests
                    Main.ToolOpenDisc.PerformClick()
                    Assert.Equal("This disc have benn added.", Ui.Messages.Last())
                    Assert.Equal(1, Main.MyDiscHelper.MyCollections(1).Count)
+
+                   Main.TreeView.SelectedNode = Nothing
+                   Ui.Answer(OpenFile(Saved), Ui.Press(DialogResult.OK))
+                   Main.ToolOpenDisc.PerformClick()
+                   Assert.Equal({"This disc have benn added.", "1"}, {Ui.Messages.Last(), CStr(Main.MyDiscHelper.MyCollections(0).Count)})
                End Sub)
     End Sub
 

@@ -20,6 +20,18 @@ Public Class RulesTests
     End Function
 
     <Fact>
+    Public Sub AddRangeAppendsEachCollectionOfTheOtherCatalogue()
+        Dim Other As New DiscCollections
+        Other.Add(New DiscCollection With {.CollectionName = "Music"})
+        Other(0).Add(New Disc With {.DiscName = "Disc1"})
+        Other.Add(New DiscCollection With {.CollectionName = "Films"})
+        Dim Catalogue As New DiscCollections
+        Catalogue.AddRange(Other)
+        Assert.Equal({"Music", "Films"}, Catalogue.Cast(Of DiscCollection).Select(Function(Collection) Collection.CollectionName))
+        Assert.Equal("Disc1", Catalogue(0)(0).DiscName)
+    End Sub
+
+    <Fact>
     Public Sub ADiscWrittenAndReadBackKeepsItsNestedTreeInOrderWithSizesCountsAndIDs()
         Ui.Run(Sub()
                    Ui.MakeDrive("E:")

@@ -56,6 +56,11 @@ Public Class SearchTests
                    Assert.Equal("a.mp3", Main.ListView_Browser.SelectedItems(0).Text)
                    Dim Rock As DiscFolder = NodeToFolder(Main.TreeView.SelectedNode, Main.MyDiscHelper)
                    Assert.Equal(Rock.ID, Rock.Files(0).ParentID)
+
+                   Main.ToolComboBoxSearch.Text = "ROCK"
+                   Main.TreeView.SelectedNode = Nothing
+                   Ui.Raise(Main, "ToolComboBoxSearch_KeyPress", New KeyPressEventArgs(ChrW(13)))
+                   Assert.Equal({"Rock"}, Found(Main))
                End Sub)
     End Sub
 

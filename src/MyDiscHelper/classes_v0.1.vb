@@ -336,7 +336,7 @@ Namespace MyDiscHelper
             List.Add(MyDiscCollection)
         End Sub
 
-        Public Overloads Sub AddRange(ByVal Items As DiscCollection)
+        Public Overloads Sub AddRange(ByVal Items As DiscCollections)
             Dim Element As DiscCollection
             For Each Element In Items
                 List.Add(Element)
