@@ -478,13 +478,21 @@ Module Functions
                 TempString = BinRed.ReadString
                 Dim TempFileStream As New FileStream(IO.Path.GetFullPath("Data\" & TempString & "\" & TempString & ".DHF"), FileMode.Open, FileAccess.Read)
                 Dim TempBinaryReader As New BinaryReader(TempFileStream)
-                TempCollection.Add(FileToDisc(TempBinaryReader))
+                ' The disc file is closed once read, also when reading it fails.
+                Try
+                    TempCollection.Add(FileToDisc(TempBinaryReader))
+                Finally
+                    TempFileStream.Close()
+                    TempBinaryReader.Close()
+                End Try
 
                 TempBitmap_Large = New Bitmap(IO.Path.GetFullPath(IO.Path.Combine("Data", TempString, "Icon", "L" & TempString & ".ico")))
                 TempIcon_Large = Icon.FromHandle(TempBitmap_Large.GetHicon)
                 ' Icons are keyed by disc name. The small icon is shared by the small list view
                 ' and the tree view.
                 FormMain.ImageList_ListView_Large.Images.Add(TempString, TempIcon_Large)
+                ' The lists keep copies, and Dispose leaves GetHicon's handle, so it is destroyed.
+                DestroyIcon(TempIcon_Large.Handle)
                 TempBitmap_Large.Dispose()
                 TempIcon_Large.Dispose()
 
@@ -492,11 +500,9 @@ Module Functions
                 TempIcon_Small = Icon.FromHandle(TempBitmap_Small.GetHicon)
                 FormMain.ImageList_ListView_Small.Images.Add(TempString, TempIcon_Small)
                 FormMain.ImageList_TreeView.Images.Add(TempString, TempIcon_Small)
+                DestroyIcon(TempIcon_Small.Handle)
                 TempBitmap_Small.Dispose()
                 TempIcon_Small.Dispose()
-
-                TempFileStream.Close()
-                TempBinaryReader.Close()
             Next
         End With
         TempBitmap_Large = Nothing

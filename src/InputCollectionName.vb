@@ -42,7 +42,10 @@ Public Class InputCollectionName
         Me.Opacity = 0.8
 
         TextBox1.Focus()
-        Me.Icon = Icon.FromHandle(Resources.SCollection.GetHicon)
+        ' The form keeps a copy of the icon, so GetHicon's handle is destroyed.
+        Dim IconHandle As IntPtr = Resources.SCollection.GetHicon
+        Me.Icon = Icon.FromHandle(IconHandle).Clone()
+        DestroyIcon(IconHandle)
 
         Select Case CurrentLang
             Case Language.CH

@@ -117,14 +117,17 @@ Public Class SelectDisc
                 Dim TempStr As String
                 TempStr = TempDrive(TempInt) & ":\"
                 SHGetFileInfo(TempStr, 128, TempFileIcon, Marshal.SizeOf(TempFileIcon), 256)
-                TempLIcon(TempInt) = Icon.FromHandle(TempFileIcon.hIcon)
+                ' The shell's icon handle is copied, then destroyed.
+                TempLIcon(TempInt) = Icon.FromHandle(TempFileIcon.hIcon).Clone()
+                DestroyIcon(TempFileIcon.hIcon)
                 ImageList.Images.Add(TempDrive(TempInt) & ":\", TempLIcon(TempInt))
 
                 TempStr = TempDrive(TempInt) & ":\"
                 ' 273 is SHGFI_ICON with SHGFI_SMALLICON and SHGFI_USEFILEATTRIBUTES, and 256
                 ' above is SHGFI_ICON alone, for the large icon.
                 SHGetFileInfo(TempStr, 128, TempFileIcon, Marshal.SizeOf(TempFileIcon), 273)
-                TempSIcon(TempInt) = Icon.FromHandle(TempFileIcon.hIcon)
+                TempSIcon(TempInt) = Icon.FromHandle(TempFileIcon.hIcon).Clone()
+                DestroyIcon(TempFileIcon.hIcon)
                 ListView.Items.Add(Dir(TempDrive(TempInt) & ":", FileAttribute.Volume), Dir(TempDrive(TempInt) & ":", FileAttribute.Volume) & " (" & TempDrive(TempInt) & ":)", TempInt)
 
             End If
@@ -152,7 +155,10 @@ Public Class SelectDisc
     End Sub
 
     Private Sub SelectDisc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = Icon.FromHandle(My.Resources.SDisc.GetHicon)
+        ' The form keeps a copy of the icon, so GetHicon's handle is destroyed.
+        Dim IconHandle As IntPtr = My.Resources.SDisc.GetHicon
+        Me.Icon = Icon.FromHandle(IconHandle).Clone()
+        DestroyIcon(IconHandle)
         Me.Opacity = 0.8
 
         OK_Button.Enabled = False

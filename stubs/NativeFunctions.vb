@@ -27,4 +27,14 @@ Partial Module Functions
         Return New IntPtr(1)
     End Function
 
+    ''' <summary>
+    ''' Stands in for user32's DestroyIcon. Here an icon handle, from Bitmap.GetHicon or from
+    ''' SHGetFileInfo above, is an image of libgdiplus, which GdipDisposeImage frees.
+    ''' </summary>
+    Public Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+        Return GdipDisposeImage(hIcon) = 0
+    End Function
+
+    Private Declare Function GdipDisposeImage Lib "gdiplus.dll" (ByVal image As IntPtr) As Integer
+
 End Module

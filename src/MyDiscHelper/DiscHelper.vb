@@ -61,7 +61,7 @@ Namespace MyDiscHelper
         ''' <summary>
         ''' Reads one disc file in the layout DiscToFile writes, with the path resolved against the
         ''' current directory. A missing file throws from the FileStream constructor. The streams
-        ''' are closed only when FileToDisc returns normally.
+        ''' are closed also when FileToDisc throws.
         ''' </summary>
         Public Function ReadDiscFile(ByVal FilePath As String) As Disc
             Dim TempFileStream As New System.IO.FileStream(Path.GetFullPath(FilePath), FileMode.Open, FileAccess.Read)
@@ -69,12 +69,14 @@ Namespace MyDiscHelper
 
             Dim TempDisc As New Disc
 
-            TempDisc = FileToDisc(TempBin)
-
-            TempBin.Close()
-            TempBin = Nothing
-            TempFileStream.Close()
-            TempFileStream = Nothing
+            Try
+                TempDisc = FileToDisc(TempBin)
+            Finally
+                TempBin.Close()
+                TempBin = Nothing
+                TempFileStream.Close()
+                TempFileStream = Nothing
+            End Try
 
             Return TempDisc
         End Function
@@ -97,12 +99,14 @@ Namespace MyDiscHelper
                 ' CreateNew throws IOException if the file appeared after the Exists check.
                 Dim TempFileStream As New System.IO.FileStream(Path.GetFullPath("Data\" & FilePath & "\" & FilePath & ".DHF"), FileMode.CreateNew)
                 Dim TempBin As New BinaryWriter(TempFileStream)
-                DiscToFile(TempBin, TempDisc)
-
-                TempBin.Close()
-                TempBin = Nothing
-                TempFileStream.Close()
-                TempFileStream = Nothing
+                Try
+                    DiscToFile(TempBin, TempDisc)
+                Finally
+                    TempBin.Close()
+                    TempBin = Nothing
+                    TempFileStream.Close()
+                    TempFileStream = Nothing
+                End Try
             End If
         End Sub
 #End Region
@@ -144,20 +148,22 @@ Namespace MyDiscHelper
             Dim TempFileStream As New FileStream(Config_File_Path, FileMode.Open, FileAccess.Read)
             Dim TempBin As New BinaryReader(TempFileStream)
 
-            With TempCollections
-                .CollectionsName = TempBin.ReadString
-                Try
-                    Do
-                        .Add(FileToDiscCollection(TempBin))
-                    Loop
-                Catch ex As EndOfStreamException
-                End Try
-            End With
-
-            TempFileStream.Close()
-            TempFileStream = Nothing
-            TempBin.Close()
-            TempBin = Nothing
+            Try
+                With TempCollections
+                    .CollectionsName = TempBin.ReadString
+                    Try
+                        Do
+                            .Add(FileToDiscCollection(TempBin))
+                        Loop
+                    Catch ex As EndOfStreamException
+                    End Try
+                End With
+            Finally
+                TempFileStream.Close()
+                TempFileStream = Nothing
+                TempBin.Close()
+                TempBin = Nothing
+            End Try
 
             Return TempCollections
         End Function
@@ -403,9 +409,12 @@ Namespace MyDiscHelper
             Functions.SHGetFileInfo(Ext, &H80, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), &H111)
             Dim eIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(fInfo.hIcon)
             TempImgSmall.Images.Add(MyExt, eIcon)
+            ' The list keeps a copy, so the shell's handle is destroyed.
+            Functions.DestroyIcon(fInfo.hIcon)
             Functions.SHGetFileInfo(Ext, &H80, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), &H110)
             eIcon = System.Drawing.Icon.FromHandle(fInfo.hIcon)
             TempImgLarge.Images.Add(MyExt, eIcon)
+            Functions.DestroyIcon(fInfo.hIcon)
             eIcon = Nothing
             fInfo = New Functions.SHFILEINFO
 
