@@ -103,8 +103,8 @@ Partial Public Class FormMain
 
 
     ''' <summary>
-    ''' Fills the info panel for the selected hit. It matches by displayed name, files first, so
-    ''' when a file and a folder share a name the file's details are shown. The first match wins.
+    ''' Fills the info panel for the selected hit: the result at the selected row, which lists
+    ''' folders before files. With nothing selected, the first result named InfoName is shown.
     ''' </summary>
     Private Sub ListView_Find_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView_Find.SelectedIndexChanged
         TabInfoView.SelectedTab = TabInfo
@@ -119,7 +119,7 @@ Partial Public Class FormMain
         InfoLabelL.Visible = False
         InfoLabel.Visible = False
         For TempInt = 0 To TempFolder.Files.Count - 1
-            If TempFolder.Files(TempInt).FileName = InfoName.Text Then
+            If TempFolder.Files(TempInt).FileName = InfoName.Text And (ListView_Find.SelectedItems.Count = 0 OrElse ListView_Find.SelectedItems(0).Index = TempFolder.Folders.Count + TempInt) Then
                 TempFile = TempFolder.Files(TempInt)
                 PictureBox1.Image = ImageList_ListView_Large.Images(MyDiscHelper.GetIconIndex(TempFile.FileType, ImageList_ListView_Large, ImageList_ListView_Small))
                 InfoType.Text = TempFile.FileType
@@ -138,7 +138,7 @@ Partial Public Class FormMain
         Next TempInt
         Dim TempFolder2 As MyDiscHelper.DiscFolder
         For TempInt = 0 To TempFolder.Folders.Count - 1
-            If TempFolder.Folders(TempInt).FolderName = InfoName.Text Then
+            If TempFolder.Folders(TempInt).FolderName = InfoName.Text And (ListView_Find.SelectedItems.Count = 0 OrElse ListView_Find.SelectedItems(0).Index = TempInt) Then
                 TempFolder2 = TempFolder.Folders(TempInt)
                 PictureBox1.Image = ImageList_ListView_Large.Images(1)
                 InfoSize.Text = ReturnSize(TempFolder2.FolderSize)

@@ -366,9 +366,9 @@ Partial Public Class FormMain
                 If Microsoft.VisualBasic.Right(TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text, 1) = "*" Then
                     MyDiscHelper.SaveDiscFile(MyDiscHelper.MyCollections.Item(CollectionIndex).Item(TempInt).DiscName, MyDiscHelper.MyCollections.Item(CollectionIndex).Item(TempInt))
                     TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text = Microsoft.VisualBasic.Left(TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text, Len(TreeView.Nodes(CollectionIndex).Nodes(TempInt).Text) - 2)
-                    MsgBox("光盘集合 " & MyDiscHelper.MyCollections.Item(CollectionIndex).CollectionName & " 所有光盘信息保存成功！", MsgBoxStyle.Information)
                 End If
             Next
+            MsgBox("光盘集合 " & MyDiscHelper.MyCollections.Item(CollectionIndex).CollectionName & " 所有光盘信息保存成功！", MsgBoxStyle.Information)
         End If
     End Sub
 

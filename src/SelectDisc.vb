@@ -12,6 +12,7 @@ Public Class SelectDisc
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
         Dim IsAdd As Boolean = False
+        Dim IsAsked As Boolean = False
 
         ' MultiSelect is off, so item 0 is the only selection. This throws if nothing is selected.
         SelectDriveName = ListView.SelectedItems(0).Text
@@ -31,7 +32,7 @@ Public Class SelectDisc
             End If
 
             ' Item Name is the volume label, set as the item key in LoadDisc.
-            If TempDisc.DiscLabel = ListView.SelectedItems(0).Name Then
+            If TempDisc.DiscLabel = ListView.SelectedItems(0).Name And Not IsAsked Then
                 Dim Result As MsgBoxResult
 
                 Select Case CurrentLang
@@ -40,12 +41,12 @@ Public Class SelectDisc
                     Case Language.EN
                         Result = MsgBox(My.Resources.MayAdded_EN, MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question)
                 End Select
-                ' Yes leaves IsAdd False, so the disc is still added and later discs are not
-                ' checked for name clashes. No sets IsAdd and skips the adding block, yet the
-                ' dialog still closes with OK. Cancel keeps the dialog open.
+                ' Yes leaves IsAdd False, so the disc is still added once later discs are checked
+                ' for name clashes, without asking again. No sets IsAdd and skips the adding
+                ' block, yet the dialog still closes with OK. Cancel keeps the dialog open.
                 Select Case Result
                     Case MsgBoxResult.Yes
-                        Exit For
+                        IsAsked = True
                     Case MsgBoxResult.No
                         IsAdd = True
                         Exit For
@@ -80,18 +81,16 @@ Public Class SelectDisc
                 .Expand()
             End With
 
-            ' The browser list gets the new disc only while a top-level node is selected in the
-            ' tree.
-            If FormMain.TreeView.SelectedNode.Level = 0 Then
+            ' The browser list gets the new disc only while the collection it went into is the
+            ' selected top-level node in the tree.
+            If FormMain.TreeView.SelectedNode.Level = 0 And FormMain.TreeView.SelectedNode.Index = ComboBox1.SelectedIndex Then
                 FormMain.ListView_Browser.Items.Add(TempNode.Text, TextBoxDiscName.Text)
             End If
 
             TempDir = Nothing
+            ' Only an added disc makes the catalogue unsaved.
+            FormMain.IsSaved = False
         End If
-
-        ' Runs on both the Yes and No answers, so the catalogue counts as unsaved even when
-        ' nothing was added.
-        FormMain.IsSaved = False
 
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -104,6 +103,8 @@ Public Class SelectDisc
 
     Private Sub LoadDisc()
         ListView.Items.Clear()
+        ' Items take their drive's icon by index, so the icons of an earlier load go too.
+        ImageList.Images.Clear()
 
         Dim TempDrive As String() = GetCDROMDrive()
         Dim TempFileIcon As New SHFILEINFO
