@@ -117,16 +117,14 @@ Public Class SelectDisc
 
                 Dim TempStr As String
                 TempStr = TempDrive(TempInt) & ":\"
-                SHGetFileInfo(TempStr, 128, TempFileIcon, Marshal.SizeOf(TempFileIcon), 256)
+                SHGetFileInfo(TempStr, FILE_ATTRIBUTE_NORMAL, TempFileIcon, Marshal.SizeOf(TempFileIcon), SHGFI_ICON)
                 ' The shell's icon handle is copied, then destroyed.
                 TempLIcon(TempInt) = Icon.FromHandle(TempFileIcon.hIcon).Clone()
                 DestroyIcon(TempFileIcon.hIcon)
                 ImageList.Images.Add(TempDrive(TempInt) & ":\", TempLIcon(TempInt))
 
                 TempStr = TempDrive(TempInt) & ":\"
-                ' 273 is SHGFI_ICON with SHGFI_SMALLICON and SHGFI_USEFILEATTRIBUTES, and 256
-                ' above is SHGFI_ICON alone, for the large icon.
-                SHGetFileInfo(TempStr, 128, TempFileIcon, Marshal.SizeOf(TempFileIcon), 273)
+                SHGetFileInfo(TempStr, FILE_ATTRIBUTE_NORMAL, TempFileIcon, Marshal.SizeOf(TempFileIcon), SHGFI_ICON Or SHGFI_SMALLICON Or SHGFI_USEFILEATTRIBUTES)
                 TempSIcon(TempInt) = Icon.FromHandle(TempFileIcon.hIcon).Clone()
                 DestroyIcon(TempFileIcon.hIcon)
                 ListView.Items.Add(Dir(TempDrive(TempInt) & ":", FileAttribute.Volume), Dir(TempDrive(TempInt) & ":", FileAttribute.Volume) & " (" & TempDrive(TempInt) & ":)", TempInt)

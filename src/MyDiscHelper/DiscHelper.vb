@@ -406,12 +406,12 @@ Namespace MyDiscHelper
             fInfo = New Functions.SHFILEINFO
             ' The two calls differ only in their last flag. The first result goes to the small
             ' list, the second to the large.
-            Functions.SHGetFileInfo(Ext, &H80, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), &H111)
+            Functions.SHGetFileInfo(Ext, FILE_ATTRIBUTE_NORMAL, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), SHGFI_ICON Or SHGFI_SMALLICON Or SHGFI_USEFILEATTRIBUTES)
             Dim eIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(fInfo.hIcon)
             TempImgSmall.Images.Add(MyExt, eIcon)
             ' The list keeps a copy, so the shell's handle is destroyed.
             Functions.DestroyIcon(fInfo.hIcon)
-            Functions.SHGetFileInfo(Ext, &H80, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), &H110)
+            Functions.SHGetFileInfo(Ext, FILE_ATTRIBUTE_NORMAL, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), SHGFI_ICON Or SHGFI_LARGEICON Or SHGFI_USEFILEATTRIBUTES)
             eIcon = System.Drawing.Icon.FromHandle(fInfo.hIcon)
             TempImgLarge.Images.Add(MyExt, eIcon)
             Functions.DestroyIcon(fInfo.hIcon)
