@@ -39,7 +39,7 @@ Partial Class FormMain
         Me.ToolOpenDisc = New System.Windows.Forms.ToolStripButton()
         Me.ToolSaveDisc = New System.Windows.Forms.ToolStripButton()
         Me.ToolSaveAll = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolExit = New System.Windows.Forms.ToolStripButton()
         Me.ToolBarFunction = New System.Windows.Forms.ToolStrip()
         Me.ToolLabelSearch = New System.Windows.Forms.ToolStripLabel()
@@ -308,7 +308,7 @@ Partial Class FormMain
         '
         Me.ToolBarMain.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.ToolBarMain.ImageScalingSize = New System.Drawing.Size(32, 32)
-        Me.ToolBarMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolNewDisc, Me.ToolNewCollection, Me.ToolOpenDisc, Me.ToolSaveDisc, Me.ToolSaveAll, Me.ToolStripButton1, Me.ToolExit})
+        Me.ToolBarMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolNewDisc, Me.ToolNewCollection, Me.ToolOpenDisc, Me.ToolSaveDisc, Me.ToolSaveAll, Me.ToolStripSeparator3, Me.ToolExit})
         Me.ToolBarMain.Location = New System.Drawing.Point(0, 24)
         Me.ToolBarMain.Name = "ToolBarMain"
         Me.ToolBarMain.Size = New System.Drawing.Size(915, 52)
@@ -360,10 +360,10 @@ Partial Class FormMain
         Me.ToolSaveAll.Text = "Save All"
         Me.ToolSaveAll.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
-        'ToolStripButton1
+        'ToolStripSeparator3
         '
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(6, 52)
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 52)
         '
         'ToolExit
         '

@@ -5,11 +5,7 @@ Partial Public Class FormMain
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' This field is declared as a separator, not a button, despite its name. It has no Click
-    ''' behaviour of its own.
-    ''' </summary>
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolExit As System.Windows.Forms.ToolStripButton
     Friend WithEvents MenuLang As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuLangEN As System.Windows.Forms.ToolStripMenuItem
