@@ -553,10 +553,10 @@ Partial Public Class FormMain
         ' An empty tree has nothing to search, so Enter is ignored.
         If TreeView.Nodes.Count > 0 Then
 
-            ' Enter (character 13) starts a search only when at least 3 characters are typed. This
+            ' Enter starts a search only when at least 3 characters are typed. This
             ' matches the threshold in the TextChanged handler. A collection node, or no node,
             ' searches the whole collection, and a disc or deeper node searches the current disc.
-            If e.KeyChar = ChrW(13) And ToolComboBoxSearch.Text.Length >= 3 Then
+            If e.KeyChar = ControlChars.Cr And ToolComboBoxSearch.Text.Length >= 3 Then
                 If TreeView.SelectedNode Is Nothing OrElse TreeView.SelectedNode.Level = 0 Then
                     FindFromCurrentCollection_Click(sender, e)
                 Else
