@@ -388,8 +388,6 @@ Namespace MyDiscHelper
         ''' index 7.
         ''' </summary>
         Public Function GetIconIndex(ByVal Ext As String, ByRef TempImgLarge As ImageList, ByRef TempImgSmall As ImageList) As Integer
-            Dim Index As Integer = 0
-
             Dim i As Integer = 0
             Dim fInfo As Functions.SHFILEINFO
             Dim MyExt As String = UCase(Ext)
