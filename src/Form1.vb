@@ -1,5 +1,6 @@
 ''' <summary>
-''' Empty main window; its layout comes entirely from InitializeComponent in the designer file.
+''' Empty form, which nothing shows. Its layout comes entirely from InitializeComponent in the
+''' designer file.
 ''' </summary>
 Public Class Form1
 
