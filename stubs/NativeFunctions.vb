@@ -1,5 +1,6 @@
-' Stand-in for kernel32's GetDriveType and shell32's SHGetFileInfo, which this machine can't have.
-' They keep the names and signatures of the two Declare statements, so no caller changes.
+' Stand-in for kernel32's GetDriveType, shell32's SHGetFileInfo and user32's DestroyIcon, which
+' this machine can't have. The first two keep the names and signatures of the Declare statements
+' they replace, so no caller changes.
 Partial Module Functions
 
     ''' <summary>
