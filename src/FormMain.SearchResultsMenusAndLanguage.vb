@@ -73,9 +73,8 @@ Partial Public Class FormMain
             ParentID = MyDiscHelper.SearchResultFolder.Folders(ListView_Find.SelectedItems(0).Index).ParentID
         End If
         ' ParentID is matched against a disc node's name, without its unsaved marker (GetRealName).
-        ' Parts 1 to Length-2 of the ID are child
-        ' indexes walked down from that disc, and the last part is the item's row in
-        ' ListView_Browser. Part 0 is not used in the walk.
+        ' Parts 1 to Length-2 of the ID are child indexes walked down from that disc, and the last
+        ' part is the item's row in ListView_Browser. Part 0 is not used in the walk.
         FullPath = Split(ID, ".")
         For Each CollectionNode As TreeNode In TreeView.Nodes
             For Each DiscNode As TreeNode In CollectionNode.Nodes
